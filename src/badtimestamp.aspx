@@ -1,4 +1,4 @@
-<%@ Page Language="vb" AutoEventWireup="false" CodeFile="badtimestamp.aspx.vb" Inherits="hosts_gatewayerrors_badtimestamp" ViewStateEncryptionMode="Always" EnableSessionState="True" %>
+<%@ Page Language="vb" AutoEventWireup="false" CodeBehind="badtimestamp.aspx.vb" Inherits="hosts_gatewayerrors_badtimestamp" ViewStateEncryptionMode="Always" EnableSessionState="True" %>
 
 <!DOCTYPE html>
 

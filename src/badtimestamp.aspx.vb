@@ -1,6 +1,6 @@
 Imports Passwordstate
 
-Partial Class hosts_gatewayerrors_badtimestamp
+Partial Public Class hosts_gatewayerrors_badtimestamp
     Inherits System.Web.UI.Page
 
     Protected WithEvents TitleLabel As System.Web.UI.WebControls.Label

@@ -1,0 +1,1 @@
+CREATE TABLE SessionRecordings (SessionRecordingID INTEGER PRIMARY KEY);
