@@ -2,10 +2,11 @@ Namespace Passwordstate
     Public Class Common
 
         Public Shared Sub QuerySessionStatus(ByVal PageURL As String)
-            Dim CurrentContext As HttpContext = HttpContext.Current
-            If CurrentContext.Session.IsNewSession AndAlso CurrentContext.Request.Cookies("ASP.NET_SessionId") IsNot Nothing Then
-                CurrentContext.Response.Redirect(FormsAuthentication.LoginUrl & "?ReturnUrl=" & HttpUtility.UrlEncode(PageURL))
-            End If
+            With System.Web.HttpContext.Current
+                If .Session.IsNewSession AndAlso .Request.Cookies("ASP.NET_SessionId") IsNot Nothing Then
+                    .Response.Redirect(System.Web.Security.FormsAuthentication.LoginUrl & "?ReturnUrl=" & System.Web.HttpUtility.UrlEncode(PageURL))
+                End If
+            End With
         End Sub
 
     End Class

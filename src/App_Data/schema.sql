@@ -1,1 +1,1 @@
-CREATE TABLE SessionRecordings (SessionRecordingID INTEGER PRIMARY KEY);
+CREATE TABLE IF NOT EXISTS SessionRecordings (SessionRecordingID INTEGER PRIMARY KEY);
